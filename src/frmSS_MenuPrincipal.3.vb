@@ -23,7 +23,7 @@ Partial Public Class frmSS_MenuPrincipal
 
     Private strSvrSqlCnx As String
     Private claGraCnxLicSvr As claseGrabarCnxLicSvr
-    Private ActualizaSsDat As dllActualizaSsDat.claActSsDat
+    Private ActualizaSsDat As claseInstalarSS
     Dim strMensaje As String
     Dim strSistema As String
 
@@ -67,7 +67,7 @@ Partial Public Class frmSS_MenuPrincipal
     ''' ss.dat, clock, database, licence, authorisations, then the menu itself. Every rejection
     ''' closes the form and leaves at once, so no later step runs on a refused start.
     ''' </summary>
-    Private Sub frmSS_MenuPrincipal_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmSS_MenuPrincipal_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' A jalsanix.txt file in strPathDocs turns off the single-copy check; the same file also
         ' turns it off for the modules in Ejecutar_proceso.
@@ -130,7 +130,7 @@ Partial Public Class frmSS_MenuPrincipal
         mPathUrl = "http://" & mSvr
 
         ' Install runs before the read, so Leer_SsDat sees the file it just put in place.
-        ActualizaSsDat.Instalar_SsDat()
+        ActualizaSsDat.Instalar_PswSS()
         Me.Leer_SsDat()
 
         ' strPF from the environment has no trailing backslash, so strDirUti must carry both a
@@ -324,7 +324,7 @@ Partial Public Class frmSS_MenuPrincipal
         Exit Sub
 
     End Sub
-    Private Sub frmSS_MenuPrincipal_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmSS_MenuPrincipal_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         System.Media.SystemSounds.Exclamation.Play()
         Timer1.Enabled = False
         Timer2.Enabled = False
