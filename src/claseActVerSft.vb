@@ -12,7 +12,7 @@ Public Class claseActVerSft
     Dim RegVVsft As VVsft
 
     Public Structure VVsft
-        <VBFixedString(602), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=602)> Public strLineaVvsft As String
+        <VBFixedString(602), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=602)> Public strLineaVvsft As String
     End Structure
 
     Dim strRegVer As RegistroVersion
@@ -71,8 +71,8 @@ Public Class claseActVerSft
     Dim objStreamWriter As System.IO.StreamWriter
     Dim RegPrm As Parametro
     Structure Parametro
-        <VBFixedString(3), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=3)> Public Licencia As String
-        <VBFixedString(60), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=60)> Public Servidor As String
+        <VBFixedString(3), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=3)> Public Licencia As String
+        <VBFixedString(60), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=60)> Public Servidor As String
     End Structure
     Public Sub Actualizar_VersionSft()
         ' On 64-bit Windows the program folder lives under the 32-bit Program Files directory, so

@@ -640,7 +640,7 @@ Partial Public Class frmSS_MenuPrincipal
 
             objStreamReader.Close()
         Catch ex As Exception
-            objStreamReader.Close()
+            If objStreamReader IsNot Nothing Then objStreamReader.Close()
         End Try
     End Sub
 

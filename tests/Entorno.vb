@@ -40,6 +40,40 @@ Public Module Entorno
         Return strArch
     End Function
 
+    ''' <summary>The folder the download server stand-in serves (scripts/entorno.sh).</summary>
+    Public ReadOnly Descargas As String = If(Environment.GetEnvironmentVariable("MINELIO_DESCARGAS"), "/tmp/minelio/descargas")
+
+    Public Function Publicar(ByVal strRuta As String, ByVal strTexto As String) As String
+        Dim strArch As String = Path.Combine(Descargas, strRuta.TrimStart("/"c))
+        Directory.CreateDirectory(Path.GetDirectoryName(strArch))
+        File.WriteAllText(strArch, strTexto)
+        Return strArch
+    End Function
+
+    ''' <summary>Runs a statement on a database of the SQL Server stand-in, as a test's own insert.</summary>
+    Public Function Sql(ByVal strBase As String, ByVal strSentencia As String) As Integer
+        Using cnnBase As New SqlClient.SqlConnection("Data Source=localhost,1433;User ID=sa;Password=x;Initial Catalog=" & strBase)
+            cnnBase.Open()
+            Return New SqlClient.SqlCommand(strSentencia, cnnBase).ExecuteNonQuery()
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Everything the start checks before the licence: utilities, key tool and documents, the
+    ''' settings pointing at this machine, ss.dat on the download server (user and a validity date
+    ''' in the past), the connection file and the PC licence file.
+    ''' </summary>
+    Public Sub Instalacion(Optional ByVal strServidor As String = "localhost,1433")
+        ' Network access (010110): the licence service is asked on the server of the connection.
+        Utilerias()
+        Escribir("JalsanixDocs\SqlServer.txt", "localhost")
+        Escribir("CumbreDocs\SqlServer.txt", "localhost")
+        Directory.CreateDirectory(ProgramFiles & "/Utilerias Cumbre/Utilerias de Base de Datos SQL")
+        Publicar("ss.dat", New EncDecMD5().EncryptPassword("USUARIO   CLAVE_DOC CLAVE_SFT CLAVE_UTI CLAVE_SQL BD        SRV       LIC       2020-01-01") & vbCrLf)
+        EscribirCifrado("WinLic\LicSvr.key", strServidor.PadRight(50) & "password" & "010110")
+        EscribirCifrado("WinLic\LicPc.key", "123456")
+    End Sub
+
     Public Sub Utilerias()
         Programa("Program Files\Utilerias JALSANIX\Utilerias de Base de Datos SQL\SieIbd.exe")
         Programa("Program Files\Utilerias JALSANIX\Autorizar Licencia\SieKey.exe")
