@@ -277,7 +277,6 @@ Public Class frmSS_AutorizarEmpresa
 
             If Not dasLicencias Is Nothing Then
                 grdLicencias.DataSource = dasLicencias.Tables("SegLicencias")
-                grdLicencias.TableStyles.Add(DataGridTableStyle1)
                 davLicencias = dasLicencias.Tables("SegLicencias").DefaultView
                 If grdLicencias.CurrentRowIndex <> -1 Then
                     grdLicencias.Select(0)

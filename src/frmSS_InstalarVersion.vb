@@ -83,6 +83,7 @@ Public Class frmSS_InstalarVersion
         ' means success.
         If Me.PruebaConexion_BDAut = "" Then
             Cursor.Current = Cursors.WaitCursor
+            Exhibe_actualizaciones()
 
             ''''manual de usuario
             modManualSis = "Act_AdministradorJalsanix.pdf"
@@ -127,7 +128,6 @@ Public Class frmSS_InstalarVersion
         End Try
         'Fin logo Jalsanix
         btnSi.Focus()
-        Me.Close()
     End Sub
     Private Sub btnSi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSi.Click
         ' 1 means the user accepted the update. The caller reads mRsp after the form closes.
@@ -163,7 +163,6 @@ Public Class frmSS_InstalarVersion
             dapAut.Fill(dasAut, "tabACt")
             If Not dasAut Is Nothing Then
                 grdAct.DataSource = dasAut.Tables("tabAct")
-                grdAct.TableStyles.Add((DataGridTableStyle1))
                 davAut = dasAut.Tables("tabAct").DefaultView
                 ' CurrentRowIndex is -1 when the grid has no rows, so the first row is selected
                 ' only if one exists.

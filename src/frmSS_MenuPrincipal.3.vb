@@ -224,6 +224,8 @@ Partial Public Class frmSS_MenuPrincipal
 
         ' Read again after the copies above, which may have replaced key files.
         Me.Leer_Licencia_SSkey()
+        strClave = modClaveLicencia
+        Leer_Parametros()
 
         ''''Actualizacion de licencia
         claGraCnxLicSvr.Grabar_AccBD()
@@ -449,7 +451,7 @@ Partial Public Class frmSS_MenuPrincipal
         Ejecutar_proceso()
     End Sub
 
-    Private Sub btnIDE_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnIDE_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnIDE.Click
         intSis = 24
         Ejecutar_proceso()
     End Sub
@@ -498,22 +500,22 @@ Partial Public Class frmSS_MenuPrincipal
         Ejecutar_proceso()
     End Sub
 
-    Private Sub btnPdv_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnPdv_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPdv.Click
         intSis = 45
         Ejecutar_proceso()
     End Sub
 
-    Private Sub btnRec_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnRec_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRec.Click
         intSis = 46
         Ejecutar_proceso()
     End Sub
 
-    Private Sub btnLis_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnLis_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLis.Click
         intSis = 47
         Ejecutar_proceso()
     End Sub
 
-    Private Sub btnCrt_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCrt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCrt.Click
         intSis = 49
         Ejecutar_proceso()
     End Sub

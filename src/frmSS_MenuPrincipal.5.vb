@@ -123,9 +123,9 @@ Partial Public Class frmSS_MenuPrincipal
 
         'Utilerias
         ctrlSis(31) = btnBak
-        ctrlSis(31) = btnInfBak
+        ctrlInf(31) = btnInfBak
         ctrlSis(32) = btnPOL
-        ctrlSis(32) = btnInfRec
+        ctrlInf(32) = btnInfRec
         ctrlSis(33) = btnDot
         ctrlInf(33) = btnInfDot
 

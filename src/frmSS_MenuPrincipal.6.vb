@@ -649,7 +649,7 @@ Partial Public Class frmSS_MenuPrincipal
     ''' file is written, and write errors are swallowed, so the label can show a setting that was
     ''' not saved.
     ''' </summary>
-    Private Sub PictureBox7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
 
         '** Para activar las verificaciones de las actualizaciones
         Select Case mMult

@@ -33,9 +33,10 @@ Public Module Entorno
         Return Escribir(strRuta, New EncDecMD5().EncryptPassword(strLinea) & vbCrLf)
     End Function
 
-    ''' <summary>An executable fixture standing for another program of the suite.</summary>
+    ''' <summary>A fixture standing for another program of the suite (tests/Modulo, version 1.0.0.0).</summary>
     Public Function Programa(ByVal strRuta As String) As String
-        Dim strArch As String = Escribir(strRuta, "#!/bin/sh" & vbLf & "echo ""$0 $@"" >> """ & Unidad & "/ejecutados.txt""" & vbLf)
+        Dim strArch As String = Escribir(strRuta, "")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Modulo.exe"), strArch, True)
         Process.Start("chmod", "+x """ & strArch & """").WaitForExit()
         Return strArch
     End Function
@@ -74,10 +75,64 @@ Public Module Entorno
         EscribirCifrado("WinLic\LicPc.key", "123456")
     End Sub
 
+    Public Function Consultar(ByVal strBase As String, ByVal strSentencia As String) As String
+        Using cnnBase As New SqlClient.SqlConnection("Data Source=localhost,1433;User ID=sa;Password=x;Initial Catalog=" & strBase)
+            cnnBase.Open()
+            Return Convert.ToString(New SqlClient.SqlCommand(strSentencia, cnnBase).ExecuteScalar())
+        End Using
+    End Function
+
+    Public Const CnnBDAut As String = "Data Source=localhost,1433;User ID=sa;Password=;Initial Catalog=BDAut"
+    ' BDAut down: the stand-in refuses the login to a database it does not hold.
+    Public Const CnnCaida As String = "Data Source=localhost,1433;User ID=sa;Password=;Initial Catalog=BDCaida"
+
+    ''' <summary>
+    ''' The main window as its Load leaves it past the licence gate (which, with no licence key, Load
+    ''' itself never passes): licence 000001 on PC 123456, the connections and download server of this
+    ''' machine, the authorisations, and the tables of modules, paths and buttons.
+    ''' </summary>
+    Public Function MenuTrasLicencia(Optional ByVal strCnnBDAut As String = CnnBDAut, Optional ByVal strAutorizaciones As String = Nothing) As frmSS_MenuPrincipal
+        Dim frmMenu As New frmSS_MenuPrincipal
+        mPathUrl = "http://localhost"
+        mstrCnnBDAut = strCnnBDAut
+        modstrCnnBDSEG = "Data Source=localhost,1433;User ID=sa;Password=;Initial Catalog=BDSeg"
+        modSvrSql = "localhost,1433"
+        modClaveLicencia = "000001" : mLicAutPc = "123456" : modLicPc = "123456"
+        modNombreEmpresa = "EMPRESA DE PRUEBA"
+        modActSft = "0"
+        modAccBD = "010010"
+        Asignar(frmMenu, "strPF", ProgramFiles)
+        Asignar(frmMenu, "strCnnBDAut", strCnnBDAut)
+        Asignar(frmMenu, "strClaveLicencia", modClaveLicencia)
+        Asignar(frmMenu, "strAutorizaciones", If(strAutorizaciones, StrDup(50, "1")))
+        For Each strPaso As String In {"Crea_controles", "Cargar_Sistemas", "Cargar_PathSistemas", "Activar_sistemas", "Carga_controles", "Leer_mMult"}
+            Llamar(frmMenu, strPaso)
+        Next
+        Return frmMenu
+    End Function
+
+    ''' <summary>Raises a control's own Click, as a user's click does.</summary>
+    Public Sub Pulsar(ByVal ctlControl As Object)
+        ctlControl.GetType().GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {GetType(EventArgs)}, Nothing).Invoke(ctlControl, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The command lines the fixture programs were started with, waiting for the first.</summary>
+    Public Function Ejecutados(Optional ByVal intEsperar As Integer = 5000) As String
+        Dim strArch As String = Unidad & "/ejecutados.txt"
+        Dim datHasta As Date = Now.AddMilliseconds(intEsperar)
+        While Not File.Exists(strArch) AndAlso Now < datHasta
+            Threading.Thread.Sleep(50)
+        End While
+        Threading.Thread.Sleep(100)
+        Return If(File.Exists(strArch), File.ReadAllText(strArch), "")
+    End Function
+
     Public Sub Utilerias()
         Programa("Program Files\Utilerias JALSANIX\Utilerias de Base de Datos SQL\SieIbd.exe")
         Programa("Program Files\Utilerias JALSANIX\Autorizar Licencia\SieKey.exe")
         Directory.CreateDirectory(Unidad & "/JalsanixDocs")
+        Directory.CreateDirectory(Unidad & "/JalsanixLics")
     End Sub
 
     Public Function Campo(ByVal objObjeto As Object, ByVal strNombre As String) As Object

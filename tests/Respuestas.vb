@@ -26,19 +26,24 @@ Public Class Respuestas
     End Property
 
     Private Sub tmrBuscar_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmrBuscar.Tick
-        For Each frmDialogo As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not frmDialogo.Modal OrElse Not frmDialogo.Visible OrElse colAtendidos.Contains(frmDialogo) Then Continue For
-            colAtendidos.Add(frmDialogo)
-            Dim fldTexto As FieldInfo = frmDialogo.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-            If fldTexto IsNot Nothing Then
-                Vistos.Add(frmDialogo.Text & "|" & CStr(fldTexto.GetValue(frmDialogo)))
-                frmDialogo.DialogResult = If(colRespuestas.Count > 0, colRespuestas.Dequeue(), DialogResult.OK)
-            Else
-                Vistos.Add(frmDialogo.Name)
+        ' Only the topmost dialog is answered: a dialog may open another from its Load.
+        Dim frmDialogo As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(frmAbierta) frmAbierta.Modal AndAlso frmAbierta.Visible)
+        If frmDialogo Is Nothing OrElse colAtendidos.Contains(frmDialogo) Then Exit Sub
+        colAtendidos.Add(frmDialogo)
+        Dim fldTexto As FieldInfo = frmDialogo.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        If fldTexto IsNot Nothing Then
+            Vistos.Add(frmDialogo.Text & "|" & CStr(fldTexto.GetValue(frmDialogo)))
+            frmDialogo.DialogResult = If(colRespuestas.Count > 0, colRespuestas.Dequeue(), DialogResult.OK)
+        Else
+            Vistos.Add(frmDialogo.Name)
+            Try
                 If Atender IsNot Nothing Then Atender(frmDialogo)
+            Catch ex As Exception
+                Vistos.Add(ex.ToString())
+            Finally
                 If frmDialogo.Visible Then frmDialogo.Close()
-            End If
-        Next
+            End Try
+        End If
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -130,7 +130,7 @@ Module SqlServer
         Dim strEsquema As String = Path.Combine(strEsquemas, strBase & ".sql")
         Dim tokRespuesta As New MemoryStream
         If strBase = "" OrElse Not File.Exists(strEsquema) Then
-            EscribirError(tokRespuesta, 4060, "Cannot open database """ & strBase & """ requested by the login. The login failed.")
+            EscribirError(tokRespuesta, 18456, "Cannot open database """ & strBase & """ requested by the login. The login failed.")
             EscribirDone(tokRespuesta, &HFD, 2, 0)
             Enviar(stmRed, tokRespuesta.ToArray())
             Return Nothing
