@@ -140,4 +140,26 @@ Public Class LanzarTests
         Dim frmMenu As frmSS_MenuPrincipal = Entorno.MenuTrasLicencia(strAutorizaciones:="10" & StrDup(29, "0") & "1")
         Assert.Equal({True, False, False, True}, {frmMenu.btnCNT.Enabled, frmMenu.btnCHP.Enabled, frmMenu.btnBak.Enabled, frmMenu.btnPOL.Enabled})
     End Sub
+    <Fact>
+    Public Sub OtrosSistemas_HabilitaPorAutorizacionYlanzaConSusRutas()
+        Entorno.Programa("Program Files\Utilerias ZENTRIX\Utilerias de Base de Datos SQL\SieIbd.exe")
+        Entorno.Programa("Program Files\Utilerias ZENTRIX\Autorizar Licencia\SieKey.exe")
+        Entorno.Escribir("ZentrixDocs\SqlServer.txt", "localhost")
+        Entorno.Programa("Program Files\ZENTRIX SOFT\Control de Servicios\SiePol.exe")
+        Entorno.Publicar("ZentrixSoftware/Control de Servicios/vSft.dat", New EncDecMD5().EncryptPassword("2026-12-01" & "1.0.0.0"))
+        Dim frmMenu As frmSS_MenuPrincipal = Entorno.MenuTrasLicencia()
+        modAutorizaciones = StrDup(31, "0") & "1" & StrDup(18, "0")
+        Dim bolHabilitados() As Boolean = Nothing
+        Using objRespuestas As New Respuestas()
+            objRespuestas.Atender = Sub(frmDialogo)
+                                        Dim frmOtros As frmSis_OtrosSis = CType(frmDialogo, frmSis_OtrosSis)
+                                        bolHabilitados = {frmOtros.btnPol.Enabled, frmOtros.btnTel.Enabled}
+                                        Entorno.Pulsar(frmOtros.btnPol)
+                                    End Sub
+            Entorno.Pulsar(frmMenu.btnPOL)
+            Assert.Contains("frmSis_OtrosSis", objRespuestas.Vistos)
+        End Using
+        Assert.Equal({True, False}, bolHabilitados)
+        Assert.Contains("SiePol.exe", Entorno.Ejecutados())
+    End Sub
 End Class
