@@ -676,7 +676,7 @@ Partial Public Class frmSS_MenuPrincipal
         Proc_EhibirDocumento()
     End Sub
 
-    Private Sub btnInfCNT_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnInfCNT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfCNT.Click
         strSistema = "Pre_Contabilidad.pps"
         strMensaje = "Sistema de Contabilidad "
         strPathDoc = strPathPreSftAdm
@@ -690,14 +690,14 @@ Partial Public Class frmSS_MenuPrincipal
         Proc_EhibirDocumento()
     End Sub
 
-    Private Sub btnInfCXC_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnInfCXC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfCXC.Click
         strSistema = "Pre_CuentasPorCobrar.pps"
         strMensaje = "Sistema de Cuentas por Cobrar "
         strPathDoc = strPathPreSftAdm
         Proc_EhibirDocumento()
     End Sub
 
-    Private Sub btnInfCXP_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnInfCXP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfCXP.Click
         strSistema = "Pre_CuentasPorPagar.pps"
         strMensaje = "Sistema de Cuentas por Pagar "
         strPathDoc = strPathPreSftAdm
@@ -725,7 +725,7 @@ Partial Public Class frmSS_MenuPrincipal
         Proc_EhibirDocumento()
     End Sub
 
-    Private Sub btnInfACT_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnInfACT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfACT.Click
         strSistema = "Pre_ActivosFijos.pps"
         strMensaje = "Sistema de Activos Fijos "
         strPathDoc = strPathPreSftAdm
@@ -774,21 +774,25 @@ Partial Public Class frmSS_MenuPrincipal
         Proc_EhibirDocumento()
     End Sub
 
-    Private Sub btnInfIDE_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnInfIDE_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfIDE.Click
         strSistema = "Pre_IdentificaciónDeDepósitos.pps"
         strMensaje = "Sistema Identificación de Depósitos "
         strPathDoc = strPathPreSftAdm
         Proc_EhibirDocumento()
     End Sub
 
-    Private Sub btnInfPdv_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnInfPdv_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfPdv.Click
         strSistema = "Pre_PuntoDeventa.pps"
         strMensaje = "Sistema Punto de Venta "
+        strPathDoc = strPathPreSftVta
+        Proc_EhibirDocumento()
     End Sub
 
-    Private Sub btnInfRec_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnInfRec_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfRec.Click
         strSistema = "Pre_Recompensas.pps"
         strMensaje = "Sistema de Recompensas "
+        strPathDoc = strPathPreSftVta
+        Proc_EhibirDocumento()
     End Sub
 
     ''' <summary>

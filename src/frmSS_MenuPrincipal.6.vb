@@ -699,7 +699,7 @@ Partial Public Class frmSS_MenuPrincipal
                 lblAct.ForeColor = Color.Red
         End Select
     End Sub
-    Private Sub ProcesosDeControlToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProcesosDeControlToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProcesosDeControlToolStripMenuItem.Click
         Cursor.Current = Cursors.WaitCursor
         Try
             With New frmSS_Procesos
@@ -716,7 +716,7 @@ Partial Public Class frmSS_MenuPrincipal
     End Sub
 
 
-    Private Sub ProyectoJalsanixToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ProyectoJalsanixToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProyectoJalsanixToolStripMenuItem.Click
         Cursor.Current = Cursors.WaitCursor
         Try
             ' Proc_EhibirDocumento takes no arguments, so these three fields are set before the

@@ -15,7 +15,7 @@ Partial Public Class frmSS_MenuPrincipal
         Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub ManualesPresentacionesYFolletosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ManualesPresentacionesYFolletosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManualesPresentacionesYFolletosToolStripMenuItem.Click
         Cursor.Current = Cursors.WaitCursor
         Try
             Dim frmMan As New frmSS_Manuales

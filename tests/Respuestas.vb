@@ -36,6 +36,12 @@ Public Class Respuestas
             frmDialogo.DialogResult = If(colRespuestas.Count > 0, colRespuestas.Dequeue(), DialogResult.OK)
         Else
             Vistos.Add(frmDialogo.Name)
+            ' Mono does not run a timer's Tick again while one is running: a fresh timer answers
+            ' the dialogs that Atender opens.
+            Dim tmrAnterior As Timer = tmrBuscar
+            tmrBuscar = New Timer With {.Interval = 40}
+            tmrBuscar.Start()
+            tmrAnterior.Stop()
             Try
                 If Atender IsNot Nothing Then Atender(frmDialogo)
             Catch ex As Exception
