@@ -565,7 +565,7 @@ Partial Public Class frmSS_MenuPrincipal
     End Sub
 
 
-    Private Sub btnUltAct_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUltAct_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUltAct.Click
         Cursor.Current = Cursors.WaitCursor
         Consultar_Version2()
         Cursor.Current = Cursors.Default

@@ -8,7 +8,7 @@ Partial Public Class frmSS_MenuPrincipal
     Private claInstalarSieVer As claseInstalarSieVer
     Private claInsUtiKey As claseInstalarUtiKey
 
-    Private Sub VersionesAutorizadasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub VersionesAutorizadasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VersionesAutorizadasToolStripMenuItem.Click
         Cursor.Current = Cursors.WaitCursor
         Dim frmSieVerVerAut As New frmSS_ConsultarVersionesAut
         frmSieVerVerAut.ShowDialog()
@@ -58,7 +58,7 @@ Partial Public Class frmSS_MenuPrincipal
     End Sub
 
     'Actualizar el sistema de Administrador
-    Private Sub ConsultarActualizacionesDelAdministradorJalsanixToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ConsultarActualizacionesDelAdministradorJalsanixToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsultarActualizacionesDelAdministradorJalsanixToolStripMenuItem.Click
         Cursor.Current = Cursors.WaitCursor
         intSis = 81
         Me.Consultar_Version()

@@ -1,0 +1,137 @@
+''' <summary>
+''' Consultar: the versions authorised for the licence and PC (frmSS_ConsultarVersionesAut, with
+''' print and install), and the updates dialog (frmSS_InstalarVersion as information).
+''' </summary>
+Public Class ConsultarTests
+    Private Const Pdf As String = Entorno.Unidad & "/JalsanixDocs/Pdf/"
+
+    Public Sub New()
+        Entorno.Limpiar()
+        Entorno.Utilerias()
+        Directory.CreateDirectory(Pdf)
+        For Each strTabla As String In {"AutAut", "AutVer"}
+            Entorno.Sql("BDAut", "DELETE FROM " & strTabla)
+        Next
+    End Sub
+
+    ''' <summary>Answers VB's InputBox with a text.</summary>
+    Private Shared Sub Contestar(ByVal frmCaja As Form, ByVal strTexto As String)
+        frmCaja.Controls.OfType(Of TextBox).First().Text = strTexto
+        CType(frmCaja.AcceptButton, Button).PerformClick()
+    End Sub
+
+    Private Function Consultar(ByVal Atender As Action(Of frmSS_ConsultarVersionesAut), ByVal strClave As String, ByVal ParamArray respuestas() As DialogResult) As Respuestas
+        Entorno.Sql("BDAut", "INSERT INTO AutAut (AutAut_Cve, AutAut_VerAut, AutAut_FecAut, AutAut_Autsp) VALUES ('00000112345601', '9.9.9.9', '2026-12-01', '1'), ('00000112345605', '0.9', '2020-01-01', '1'), ('00000299999901', '1.0', '2020-01-01', '1')")
+        Dim frmMenu As frmSS_MenuPrincipal = Entorno.MenuTrasLicencia()
+        Using objRespuestas As New Respuestas(respuestas)
+            objRespuestas.Atender = Sub(frmDialogo)
+                                        If TypeOf frmDialogo Is frmSS_ConsultarVersionesAut Then
+                                            Atender(CType(frmDialogo, frmSS_ConsultarVersionesAut))
+                                        ElseIf TypeOf frmDialogo Is frmSS_ImpReportes Then
+                                            objRespuestas.Vistos.Add(mTit & " " & modDataView.Count)
+                                        ElseIf frmDialogo.AcceptButton IsNot Nothing Then
+                                            Contestar(frmDialogo, strClave)
+                                        End If
+                                    End Sub
+            Entorno.Pulsar(frmMenu.VersionesAutorizadasToolStripMenuItem)
+            Return objRespuestas
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub VersionesAutorizadas_ListaCuentaEimprime()
+        Dim strVistas As New List(Of String)
+        Dim objRespuestas As Respuestas = Consultar(Sub(frmVersiones)
+                                                        strVistas.Add(frmVersiones.lblTot.Text & " " & frmVersiones.grdAlm.Item(0, 5).ToString)
+                                                        frmVersiones.txtClaveLicencia.Text = "000002"
+                                                        frmVersiones.txtClaveLicenciaPc.Text = "999999"
+                                                        strVistas.Add(frmVersiones.lblTot.Text)
+                                                        Entorno.Pulsar(frmVersiones.NuevoToolStripButton)
+                                                        strVistas.Add(frmVersiones.lblTot.Text & " " & frmVersiones.txtClaveLicencia.Text)
+                                                        Entorno.Pulsar(frmVersiones.ImprimirToolStripButton)
+                                                    End Sub, Nothing)
+        Assert.Equal({"2 Contabilidad", "1", "2 000001"}, strVistas)
+        Assert.Contains("Licencia  000001_123456 2", objRespuestas.Vistos)
+    End Sub
+
+    <Fact>
+    Public Sub ClaveIncorrecta_NoDesbloqueaInstalar()
+        Dim bolInstalar As Boolean = True
+        Dim objRespuestas As Respuestas = Consultar(Sub(frmVersiones)
+                                                        Entorno.Pulsar(frmVersiones.PicLogo)
+                                                        bolInstalar = frmVersiones.GroupBox2.Enabled
+                                                    End Sub, "1234")
+        Assert.Contains("No autorizado...|Contraseña inválida", objRespuestas.Vistos)
+        Assert.False(bolInstalar)
+    End Sub
+
+    Private Function Instalar(ByVal intRenglon As Integer) As Respuestas
+        Entorno.Programa("Program Files\Sistemas JALSANIX\Contabilidad\SieCnt.exe")
+        Entorno.Publicar("VersionesDeSoftware/Contabilidad/9.9.9.9_01122026/Instalar.msi", "instalador 9.9.9.9")
+        Return Consultar(Sub(frmVersiones)
+                             Entorno.Pulsar(frmVersiones.PicLogo)
+                             Assert.True(frmVersiones.GroupBox2.Enabled)
+                             frmVersiones.grdAlm.CurrentRowIndex = intRenglon
+                             Entorno.Pulsar(frmVersiones.InstalarToolStripButton)
+                         End Sub, (Now.Year + Now.Month + Now.Day + 1991).ToString, DialogResult.Yes)
+    End Function
+
+    <Fact>
+    Public Sub Instalar_VersionMasNueva_LaTraeYlaInstala()
+        Dim objRespuestas As Respuestas = Instalar(0)
+        Assert.Contains(objRespuestas.Vistos, Function(strVisto) strVisto.StartsWith("Instalación exitosa...|Versión de  Contabilidad  instalada."))
+    End Sub
+
+    <Fact>
+    Public Sub Instalar_VersionNoMasNueva_SeRechaza()
+        Entorno.Programa("Program Files\Sistemas JALSANIX\Conciliación Bancaria\SieCba.exe")
+        Dim objRespuestas As Respuestas = Instalar(1)
+        Assert.Contains(objRespuestas.Vistos, Function(strVisto) strVisto.StartsWith("No autorizado...|Sistema de  Conciliación Bancaria  "))
+    End Sub
+
+    Private Function Actualizaciones(ByVal ctlControl As Func(Of frmSS_MenuPrincipal, Object), ByVal Atender As Action(Of frmSS_InstalarVersion)) As Respuestas
+        Entorno.Programa("Program Files\Programas Vertice\Administrador Vertice\MineLio.exe")
+        Entorno.Publicar("JalbeTra/Administrador Vertice/vSft.dat", New EncDecMD5().EncryptPassword("2026-12-01" & "2.0.0.0"))
+        Entorno.Publicar("JalsanixDocumentacion/Jalsanix/Actualizaciones/Administracion/Act_AdministradorJalsanix.pdf", "actualización")
+        Entorno.Sql("BDAut", "INSERT INTO AutVer VALUES ('81', 'ERP', '2.0.0.0', 'ADMINISTRADOR', '20261201', 'Nueva versión'), ('01', 'ERP', '9.9.9.9', 'CONTABILIDAD', '20261201', 'Otra')")
+        Dim frmMenu As frmSS_MenuPrincipal = Entorno.MenuTrasLicencia()
+        Using objRespuestas As New Respuestas()
+            objRespuestas.Atender = Sub(frmDialogo)
+                                        If TypeOf frmDialogo Is frmSS_InstalarVersion Then Atender(CType(frmDialogo, frmSS_InstalarVersion))
+                                    End Sub
+            Entorno.Pulsar(ctlControl(frmMenu))
+            Return objRespuestas
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ActualizacionesDelAdministrador_InformaTraeDocumentoYmanual()
+        Dim strVistas As New List(Of String)
+        Dim objRespuestas As Respuestas = Actualizaciones(Function(frmMenu) frmMenu.ConsultarActualizacionesDelAdministradorJalsanixToolStripMenuItem,
+            Sub(frmVersion)
+                strVistas.AddRange({frmVersion.lblVerSvr.Text, frmVersion.lblVerPc.Text, frmVersion.lblReg.Text, CStr(frmVersion.GroupBox2.Visible)})
+                Entorno.Pulsar(frmVersion.DocumentacionToolStripButton)
+                Entorno.Pulsar(frmVersion.InformacionToolStripButton)
+            End Sub)
+        Assert.Equal({"2.0.0.0", "1.0.0.0", "1", "False"}, strVistas)
+        Assert.Equal("actualización", File.ReadAllText(Pdf & "Actualizacion.pdf"))
+        Assert.True(File.Exists(Pdf & "Act_AdministradorJalsanix.pdf"))
+        Assert.Contains("frmSis_Info", objRespuestas.Vistos)
+    End Sub
+
+    <Fact>
+    Public Sub UltimasActualizaciones_DeTodosLosModulosPorMeses()
+        Dim strVistas As New List(Of String)
+        Dim Leer As Action(Of frmSS_InstalarVersion) = Sub(frmVersion) strVistas.Add(frmVersion.grdAct.CaptionText & " " & frmVersion.lblReg.Text)
+        Actualizaciones(Function(frmMenu)
+                            frmMenu.nupMes.Value = 3
+                            Return frmMenu.btnUltAct
+                        End Function, Leer)
+        Entorno.Sql("BDAut", "DELETE FROM AutVer")
+        Actualizaciones(Function(frmMenu)
+                            frmMenu.nupMes.Value = 1
+                            Return frmMenu.btnUltAct
+                        End Function, Leer)
+        Assert.Equal({"ACTUALIZACIONES  EN  LOS  ULTIMOS  3  MESES 2", "ACTUALIZACIONES  EN  EL  ULTIMO  MES 2"}, strVistas)
+    End Sub
+End Class
