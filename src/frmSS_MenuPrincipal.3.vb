@@ -520,7 +520,7 @@ Partial Public Class frmSS_MenuPrincipal
         Ejecutar_proceso()
     End Sub
 
-    Private Sub btnVer_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnVer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnVer.Click
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 

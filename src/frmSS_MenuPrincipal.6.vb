@@ -371,7 +371,7 @@ Partial Public Class frmSS_MenuPrincipal
     ''' Each tick draws PicLogoF rotated by intIr degrees into PicLogo. The source image is never
     ''' changed, so the angle is absolute rather than added to the previous frame.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         strRota = intIr
         intIr = intIr + 1
         ' Suponemos que la imagen a rotar se encuentra en este archivo. 26 feb 2008
@@ -449,7 +449,7 @@ Partial Public Class frmSS_MenuPrincipal
     ''' intSegundos = 10 later gaps are 9 ticks. With intSegundos of 1 or less the equality is never
     ''' met again.
     ''' </summary>
-    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         intJr = intJr + 1
         If intJr = intSegundos Then
             Timer1.Enabled = True

@@ -31,7 +31,7 @@ Partial Public Class frmSS_MenuPrincipal
     End Sub
 
     'Instala las utilerias del sistema BD SQL
-    Private Sub InstalarUtileriasDeBDSqlYAutorizaLicenciaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InstalarUtileriasDeBDSqlYAutorizaLicenciaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InstalarUtileriasDeBDSqlYAutorizaLicenciaToolStripMenuItem.Click
         ' The default button is No (Button2), so pressing Enter does not start the installation.
         Respuesta = MessageBox.Show("El sistema verificará la versión e instalará:" & Chr(13) & "1.  Utilerias de bases de datos Sql" & Chr(13) & "2.  Autoriza Licencia" & Chr(13) & Chr(13) & "Desea actualizar el software?" & Chr(13) & "Confirmar...", "Verificar nueva versión de software...", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button2)
         If Respuesta = Windows.Forms.DialogResult.Yes Then
@@ -66,7 +66,7 @@ Partial Public Class frmSS_MenuPrincipal
         Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub ActualizarSoftwareToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ActualizarSoftwareToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ActualizarSoftwareToolStripMenuItem.Click
         Cursor.Current = Cursors.WaitCursor
 
         'Antes de ejecutar el sistema verifica que tenga instalado el software actualizaSieVer
@@ -86,7 +86,7 @@ Partial Public Class frmSS_MenuPrincipal
         Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub AcercaDeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AcercaDeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AcercaDeToolStripMenuItem.Click
         Cursor.Current = Cursors.WaitCursor
         Dim frm As New frmSS_AcercaDe
         frm.ShowDialog()

@@ -51,6 +51,14 @@ Public Module Entorno
         Return strArch
     End Function
 
+    ''' <summary>The paths the download server was asked for (its log, scripts/entorno.sh).</summary>
+    Public Function Pedidos() As String
+        Dim strLog As String = Path.Combine(Path.GetDirectoryName(Descargas), "descargas.log")
+        Using rdrLog As New StreamReader(New FileStream(strLog, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+            Return rdrLog.ReadToEnd()
+        End Using
+    End Function
+
     ''' <summary>Runs a statement on a database of the SQL Server stand-in, as a test's own insert.</summary>
     Public Function Sql(ByVal strBase As String, ByVal strSentencia As String) As Integer
         Using cnnBase As New SqlClient.SqlConnection("Data Source=localhost,1433;User ID=sa;Password=x;Initial Catalog=" & strBase)
