@@ -9,6 +9,10 @@ Public Module Entorno
     Public ReadOnly ProgramFiles As String = Unidad & "/Program Files"
 
     Public Sub Limpiar()
+        ' A dialog that an earlier test left open (Mono's DataGrid can throw out of ShowDialog).
+        For Each frmAbierta As Form In Application.OpenForms.Cast(Of Form).ToList()
+            frmAbierta.Dispose()
+        Next
         Directory.SetCurrentDirectory(Unidad)
         Environment.SetEnvironmentVariable("processor_architecture", Nothing)
         Environment.SetEnvironmentVariable("programfiles", ProgramFiles)
