@@ -8,7 +8,11 @@ Public Module Entorno
     Public Const Unidad As String = "/C"
     Public ReadOnly ProgramFiles As String = Unidad & "/Program Files"
 
+    Private lngInicioLog As Long
+
     Public Sub Limpiar()
+        Dim fiLog As New FileInfo(Path.Combine(Path.GetDirectoryName(Descargas), "descargas.log"))
+        lngInicioLog = If(fiLog.Exists, fiLog.Length, 0)
         ' A dialog that an earlier test left open (Mono's DataGrid can throw out of ShowDialog).
         For Each frmAbierta As Form In Application.OpenForms.Cast(Of Form).ToList()
             frmAbierta.Dispose()
@@ -55,11 +59,12 @@ Public Module Entorno
         Return strArch
     End Function
 
-    ''' <summary>The paths the download server was asked for (its log, scripts/entorno.sh).</summary>
+    ''' <summary>The paths the download server was asked for since Limpiar (its log, scripts/entorno.sh).</summary>
     Public Function Pedidos() As String
         Dim strLog As String = Path.Combine(Path.GetDirectoryName(Descargas), "descargas.log")
-        Using rdrLog As New StreamReader(New FileStream(strLog, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
-            Return rdrLog.ReadToEnd()
+        Using stmLog As New FileStream(strLog, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+            stmLog.Seek(lngInicioLog, SeekOrigin.Begin)
+            Return New StreamReader(stmLog).ReadToEnd()
         End Using
     End Function
 

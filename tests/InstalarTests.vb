@@ -37,17 +37,22 @@ Public Class InstalarTests
         Assert.DoesNotContain("/JalsanixUtilerias/Autorizar%20Licencia/Instalar.msi", Entorno.Pedidos())
     End Sub
 
-    <Fact>
-    Public Sub ActualizarSoftware_VersionNueva_TraeElInstaladorRestauraYarranca()
+    ''' <summary>Actualizar software with SieVer 1.0.0.0 installed and the given version on the server.</summary>
+    Private Function ActualizarSieVer(ByVal strVersion As String) As Respuestas
         Entorno.Programa(SieVer)
         Entorno.Programa("Program Files\Grupo Nubalia\Actualizar Software Nubalia Net\SieVer.exe")
-        Entorno.Publicar("CumbreSoftware/Actualizar Software Cumbre Net/vSft.dat", Version("2.0.0.0"))
+        Entorno.Publicar("CumbreSoftware/Actualizar Software Cumbre Net/vSft.dat", Version(strVersion))
         Entorno.Publicar("CumbreSoftware/Actualizar Software Cumbre Net/Instalar.msi", "sieVer")
         Using objRespuestas As New Respuestas()
             Entorno.Pulsar(Entorno.MenuTrasLicencia().ActualizarSoftwareToolStripMenuItem)
-            ' The installer is the host's part; Mono refuses to run it (README), and the code reports that.
-            Assert.StartsWith("Status|", objRespuestas.Mensajes)
+            Return objRespuestas
         End Using
+    End Function
+
+    <Fact>
+    Public Sub ActualizarSoftware_VersionNueva_TraeElInstaladorRestauraYarranca()
+        ' The installer is the host's part; Mono refuses to run it (README), and the code reports that.
+        Assert.StartsWith("Status|", ActualizarSieVer("2.0.0.0").Mensajes)
         Assert.Contains("/CumbreSoftware/Actualizar%20Software%20Cumbre%20Net/Instalar.msi", Entorno.Pedidos())
         ' The new SieVer.exe did not appear, so the backup was put back.
         Assert.True(File.Exists(Entorno.Unidad & "/" & SieVer.Replace("\", "/")))
@@ -56,13 +61,7 @@ Public Class InstalarTests
 
     <Fact>
     Public Sub ActualizarSoftware_MismaVersion_NoTraeNadaYarranca()
-        Entorno.Programa(SieVer)
-        Entorno.Programa("Program Files\Grupo Nubalia\Actualizar Software Nubalia Net\SieVer.exe")
-        Entorno.Publicar("CumbreSoftware/Actualizar Software Cumbre Net/vSft.dat", Version("1.0.0.0"))
-        Using objRespuestas As New Respuestas()
-            Entorno.Pulsar(Entorno.MenuTrasLicencia().ActualizarSoftwareToolStripMenuItem)
-            Assert.Empty(objRespuestas.Vistos)
-        End Using
+        Assert.Empty(ActualizarSieVer("1.0.0.0").Vistos)
         Assert.DoesNotContain("/CumbreSoftware/Actualizar%20Software%20Cumbre%20Net/Instalar.msi", Entorno.Pedidos())
         Assert.Contains("SieVer.exe", Entorno.Ejecutados())
     End Sub
