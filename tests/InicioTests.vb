@@ -36,6 +36,16 @@ Public Class InicioTests
         Assert.Equal("Utilerias no instaladas...|No tiene instalado Utilerias de Base de Datos SQL.", Iniciar())
     End Sub
 
+    <Theory>
+    <InlineData("Program Files/Utilerias JALSANIX/Autorizar Licencia/SieKey.exe", "Autoriza Licencia no instalado...|No tiene instalada la utileria Autoriza Licencia.")>
+    <InlineData("JalsanixDocs", "JalsanixDocs no instalado...|No tiene instalado JalsanixDocs.")>
+    Public Sub SinLlaveOsinDocumentos_RechazaConSuMensaje(ByVal strFalta As String, ByVal strMensaje As String)
+        Entorno.Utilerias()
+        Dim strRuta As String = Path.Combine(Entorno.Unidad, strFalta)
+        If Directory.Exists(strRuta) Then Directory.Delete(strRuta, True) Else File.Delete(strRuta)
+        Assert.Equal(strMensaje, Iniciar())
+    End Sub
+
     <Fact>
     Public Sub SinSsDatEnElServidorNiLocal_RechazaConSuMensaje()
         Entorno.Instalacion()
@@ -73,5 +83,21 @@ Public Class InicioTests
         Call New claseActVerSft().Actualizar_VersionSft()
         claLic.Leer_servidor()
         Assert.Equal({"SRV01", "pw", "010110", "SRV01"}, {modSvrSql, modPswSql, modAccBD, modNomSvrSql})
+    End Sub
+    <Fact>
+    Public Sub ValidarAutorizaciones_SinLicenciaActivaNiega_SinBDAutNoCambia()
+        Entorno.Sql("BDAut", "DELETE FROM AutLicencias")
+        modClaveLicencia = "000001" : mLicAutPc = "123456"
+        Dim Validar As Func(Of String, String) = Function(strCnn)
+                                                     mstrCnnBDAut = strCnn
+                                                     mSta = "1"
+                                                     Call New claseValidarAutorizaciones().Validar_Autorizaciones()
+                                                     Return mSta
+                                                 End Function
+        Assert.Equal("0", Validar(Entorno.CnnBDAut))
+        Entorno.Sql("BDAut", "INSERT INTO AutLicencias (AutLicencias_Cve) VALUES ('000001123456')")
+        Assert.Equal("1", Validar(Entorno.CnnBDAut))
+        Entorno.Sql("BDAut", "DELETE FROM AutLicencias")
+        Assert.Equal("1", Validar(Entorno.CnnCaida))
     End Sub
 End Class
