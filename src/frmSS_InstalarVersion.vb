@@ -151,7 +151,7 @@ Public Class frmSS_InstalarVersion
                     strAut = "SELECT * FROM vwVer WHERE aSis = " & PreparaStr(StrDup(2 - Len(mSis.ToString.Trim()), "0") & mSis.ToString.Trim()) & " ORDER BY aFec DESC, aVer DESC"
                 Case 1  'Solo ultimo mes
                     strFechaG = Format(mdatFec.Date, "yyyyMMdd").ToString
-                    strAut = "SELECT * FROM vwVer WHERE aFec >= " & PreparaStr(CStr(mdatFec)) & " ORDER BY aFec DESC, aVer DESC"
+                    strAut = "SELECT * FROM vwVer WHERE aFec >= " & PreparaStr(strFechaG) & " ORDER BY aFec DESC, aVer DESC"
                 Case Else
             End Select
 

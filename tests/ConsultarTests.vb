@@ -93,7 +93,7 @@ Public Class ConsultarTests
         Entorno.Programa("Program Files\Programas Vertice\Administrador Vertice\MineLio.exe")
         Entorno.Publicar("JalbeTra/Administrador Vertice/vSft.dat", New EncDecMD5().EncryptPassword("2026-12-01" & "2.0.0.0"))
         Entorno.Publicar("JalsanixDocumentacion/Jalsanix/Actualizaciones/Administracion/Act_AdministradorJalsanix.pdf", "actualización")
-        Entorno.Sql("BDAut", "INSERT INTO AutVer VALUES ('81', 'ERP', '2.0.0.0', 'ADMINISTRADOR', '20261201', 'Nueva versión'), ('01', 'ERP', '9.9.9.9', 'CONTABILIDAD', '20261201', 'Otra')")
+        Entorno.Sql("BDAut", "INSERT INTO AutVer VALUES ('81', 'ERP', '2.0.0.0', 'ADMINISTRADOR', '" & Format(Today.AddDays(-5), "yyyyMMdd") & "', 'Nueva versión'), ('01', 'ERP', '9.9.9.9', 'CONTABILIDAD', '" & Format(Today.AddMonths(-2), "yyyyMMdd") & "', 'Otra')")
         Dim frmMenu As frmSS_MenuPrincipal = Entorno.MenuTrasLicencia()
         Using objRespuestas As New Respuestas()
             objRespuestas.Atender = Sub(frmDialogo)
@@ -132,6 +132,6 @@ Public Class ConsultarTests
                             frmMenu.nupMes.Value = 1
                             Return frmMenu.btnUltAct
                         End Function, Leer)
-        Assert.Equal({"ACTUALIZACIONES  EN  LOS  ULTIMOS  3  MESES 2", "ACTUALIZACIONES  EN  EL  ULTIMO  MES 2"}, strVistas)
+        Assert.Equal({"ACTUALIZACIONES  EN  LOS  ULTIMOS  3  MESES 2", "ACTUALIZACIONES  EN  EL  ULTIMO  MES 1"}, strVistas)
     End Sub
 End Class
