@@ -24,6 +24,21 @@ start_stand_ins() {
   for port in 1433 9100 80; do
     for _ in $(seq 50); do (echo >/dev/tcp/127.0.0.1/$port) 2>/dev/null && break; sleep 0.2; done
   done
+  # The printer: CUPS with its PDF printer as the default queue, each page a PDF in $HOME/PDF.
+  if ! pgrep -x cupsd >/dev/null; then
+    cupsd -f >"$MINELIO_TMP/cups.log" 2>&1 &
+    _pids="$_pids $!"
+    for _ in $(seq 50); do lpstat -r | grep -q 'is running' && break; sleep 0.2; done
+  fi
+  lpstat -p PDF >/dev/null 2>&1 || { lpadmin -p PDF -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd &&
+    lpadmin -d PDF; } 2>/dev/null || echo "the printer stand-in could not be set up"
+}
+
+# The packages of the printer stand-in that this machine lacks (Debian's CUPS and its PDF printer).
+impresora_faltante() {
+  command -v cupsd >/dev/null || echo cups-daemon
+  command -v lpadmin >/dev/null || echo cups-client
+  [ -e /usr/lib/cups/backend/cups-pdf ] || echo printer-driver-cups-pdf
 }
 
 stop_stand_ins() { [ -n "${_pids:-}" ] && kill $_pids 2>/dev/null; true; }

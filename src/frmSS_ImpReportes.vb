@@ -17,6 +17,8 @@ Public Class frmSS_ImpReportes
 
     Private Sub btnImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnImprimir.Click
         Try
+            ' The preview leaves its own controller on the document under Mono: print to the printer.
+            pdcReporte.PrintController = New PrintControllerWithStatusDialog(New StandardPrintController)
             pdcReporte.Print()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -29,6 +29,7 @@ Public Class ConsultarTests
                                             Atender(CType(frmDialogo, frmSS_ConsultarVersionesAut))
                                         ElseIf TypeOf frmDialogo Is frmSS_ImpReportes Then
                                             objRespuestas.Vistos.Add(mTit & " " & modDataView.Count)
+                                            Entorno.Pulsar(CType(frmDialogo, frmSS_ImpReportes).btnImprimir)
                                         ElseIf frmDialogo.AcceptButton IsNot Nothing Then
                                             Contestar(frmDialogo, strClave)
                                         End If
@@ -38,8 +39,24 @@ Public Class ConsultarTests
         End Using
     End Function
 
+    ''' <summary>The text of the first PDF the printer stand-in writes to $HOME/PDF after datDesde.</summary>
+    Private Shared Function Impreso(ByVal datDesde As Date) As String
+        Dim strSalida As String = ""
+        For intIntento As Integer = 1 To 50
+            For Each strPdf As String In Directory.GetFiles(Environment.GetEnvironmentVariable("HOME") & "/PDF", "*.pdf").Where(Function(strArch) File.GetLastWriteTime(strArch) >= datDesde)
+                Using prcTexto As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & strPdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                    strSalida = prcTexto.StandardOutput.ReadToEnd()
+                End Using
+                If strSalida.Contains("Licencia") Then Return strSalida
+            Next
+            Threading.Thread.Sleep(200)
+        Next
+        Return strSalida
+    End Function
+
     <Fact>
     Public Sub VersionesAutorizadas_ListaCuentaEimprime()
+        Dim datDesde As Date = Now.AddSeconds(-1)
         Dim strVistas As New List(Of String)
         Dim objRespuestas As Respuestas = Consultar(Sub(frmVersiones)
                                                         strVistas.Add(frmVersiones.lblTot.Text & " " & frmVersiones.grdAlm.Item(0, 5).ToString)
@@ -52,6 +69,10 @@ Public Class ConsultarTests
                                                     End Sub, Nothing)
         Assert.Equal({"2 Contabilidad", "1", "2 000001"}, strVistas)
         Assert.Contains("Licencia  000001_123456 2", objRespuestas.Vistos)
+        Dim strImpreso As String = Text.RegularExpressions.Regex.Replace(Impreso(datDesde), "\s+", " ")
+        For Each strTexto As String In {"Licencia 000001_123456", "00000112345601 01 Contabilidad 9.9.9.9", "00000112345605 05 Conciliación Bancaria 0.9"}
+            Assert.Contains(strTexto, strImpreso)
+        Next
     End Sub
 
     <Fact>
