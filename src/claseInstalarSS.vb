@@ -34,8 +34,8 @@ Public Class claseInstalarSS
         strSqlServer = Mid(CurDir(), 1, 2) & "\CumbreDocs\SqlServer.txt"
         If File.Exists(strSqlServer) Then
             FileOpen(1, strSqlServer, OpenMode.Input)
-            strLinea = LineInput(1)
             Try
+                strLinea = LineInput(1)
                 mSvr = strLinea.Trim
             Catch ex As Exception
                 mSvr = ""

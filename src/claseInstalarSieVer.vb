@@ -91,13 +91,19 @@ Public Class claseInstalarSieVer
         '/////////////////////////////////////////////////////////
         Dim n As New IO.FileInfo(strPrg)
         strVerFecPc = n.LastWriteTime.ToShortDateString()
-        strVerNumPc = FileVersionInfo.GetVersionInfo(strPrg).FileVersion
+        Try
+            strVerNumPc = FileVersionInfo.GetVersionInfo(strPrg).FileVersion
+        Catch ex As Exception
+            strVerNumPc = ""
+        End Try
 
     End Sub
 
     Private Sub Proceso_ActualizacionSieVer()
 
         strPath = strPF & "\Cumbre Soft\Actualizar Software Cumbre Net"
+        ' On a first install the folder does not exist yet.
+        Directory.CreateDirectory(strPath)
         ChDir(strPath)
 
         '////////////////////////////////////////
@@ -168,7 +174,7 @@ Public Class claseInstalarSieVer
             '/// Aquí se va a reestaurar si existe el archivo SieVer.bak
             '////////////////////////////////////////
             Try
-                FileCopy("SieVer.bak", strFue)
+                FileCopy("SieVer.bak", "SieVer.exe")
             Catch ex As Exception
             End Try
         End If

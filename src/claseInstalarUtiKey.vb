@@ -51,8 +51,8 @@ Public Class claseInstalarUtiKey
         strSqlServer = Mid(CurDir, 1, 2) & "\JalsanixDocs\SqlServer.txt"
         If File.Exists(strSqlServer) Then
             FileOpen(1, strSqlServer, OpenMode.Input)
-            strLinea = LineInput(1)
             Try
+                strLinea = LineInput(1)
                 mSvr = strLinea.Trim
             Catch ex As Exception
                 mSvr = ""
@@ -150,6 +150,7 @@ Public Class claseInstalarUtiKey
 			objFso = CreateObject("Scripting.FileSystemObject")
 			strVerNumPc = objFso.GetFileVersion(strPrg)
 		Catch excepcion As Exception
+			strVerNumPc = ""
 			MessageBox.Show(excepcion.Message.ToString)
 		End Try
 	End Sub
@@ -177,6 +178,7 @@ Public Class claseInstalarUtiKey
 			proProc.WaitForExit()
 			proProc.Close()
 		Catch excepcion As Exception
+			MessageBox.Show(excepcion.Message.ToString)
 		End Try
 	End Sub
 	

@@ -128,12 +128,12 @@ Public Class frmSS_ConsultarVersionesAut
         If Not System.IO.File.Exists(strDes) Then
             bolErrTransf = True
         Else
+            bolErrTransf = False
             Instalar_Msi()
             Try
                 Kill(strDes)
             Catch er As Exception
             End Try
-            bolErrTransf = False
         End If
 
         If bolErrTransf Then
@@ -146,7 +146,11 @@ Public Class frmSS_ConsultarVersionesAut
             Beep()
             strPrg = strPF & strPathSis2(intSis) & "\" & strSis(intSis)
             Dim infEjec As FileInfo = New FileInfo(strPrg)
-            strVerPc = System.Diagnostics.FileVersionInfo.GetVersionInfo(strPrg).FileVersion
+            Try
+                strVerPc = System.Diagnostics.FileVersionInfo.GetVersionInfo(strPrg).FileVersion
+            Catch ex As Exception
+                strVerPc = ""
+            End Try
             strFecPc = infEjec.LastWriteTime.ToShortDateString
             Try
                 datFecPc = CDate(strFecPc)
@@ -155,7 +159,7 @@ Public Class frmSS_ConsultarVersionesAut
             End Try
             Beep()
          MessageBox.Show("Versión de  " & strNomSis & "  instalada." & Chr(13) & strVerPc & "  del  " & strFecPc & Chr(13) & Chr(13), _
-        "Instalación exitosa...", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        "Instalación exitosa...", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
 
     End Sub
@@ -630,11 +634,15 @@ Public Class frmSS_ConsultarVersionesAut
             Dim infEjec As FileInfo = New FileInfo(strPrg)
             Try
                 strVerPc = System.Diagnostics.FileVersionInfo.GetVersionInfo(strPrg).FileVersion
+                strFecPc = infEjec.LastWriteTime.ToShortDateString
             Catch ex As Exception
                 strVerPc = ""
+                strFecPc = ""
             End Try
 
-            If strVerSis > strVerPc Then
+            ' Compared as version numbers (10.0 is newer than 9.0), or as text when one is not a number.
+            Dim objVerSis As System.Version = Nothing, objVerPc As System.Version = Nothing
+            If If(System.Version.TryParse(strVerSis, objVerSis) AndAlso System.Version.TryParse(strVerPc, objVerPc), objVerSis > objVerPc, strVerSis > strVerPc) Then
                 Call Instalar_Software()
             Else
                 Try

@@ -70,11 +70,12 @@ Partial Public Class frmSS_FtpHtp
 
         strRegTem.RegTem = modFtp
         Try
-            ' On failure modFtp is already changed in memory but not saved.
+            ' On failure modFtp is already changed in memory but not saved, and the error is shown.
             FileOpen(1, strArchFtp, OpenMode.Random, , , 128)
             FilePut(1, strRegTem)
             FileClose(1)
         Catch ex As Exception
+            MessageBox.Show(ex.Message.ToString)
         End Try
 
         Beep()

@@ -95,11 +95,11 @@ Public Class frmSS_Manuales
         strSqlServer = Mid(CurDir(), 1, 2) & "\JalsanixDocs\SqlServer.txt"
         If System.IO.File.Exists(strSqlServer) Then
             FileOpen(1, strSqlServer, OpenMode.Input)
-            ' Only the first line of the file is read, as the server name.
-            strLinea = LineInput(1)
             Try
-                ' The Try turns a line that cannot be trimmed into an empty server name instead of
-                ' an error.
+                ' Only the first line of the file is read, as the server name.
+                strLinea = LineInput(1)
+                ' The Try turns an empty file or a line that cannot be trimmed into an empty server
+                ' name instead of an error.
                 mSvr = strLinea.Trim
             Catch ex As Exception
                 mSvr = ""

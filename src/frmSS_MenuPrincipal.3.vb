@@ -102,9 +102,10 @@ Partial Public Class frmSS_MenuPrincipal
             ' File number 1 is used and closed below. Only the first line is read, as the
             ' server name.
             FileOpen(1, strSqlServer, OpenMode.Input)
-            strLinea = LineInput(1)
-            ' If the line cannot be trimmed, mSvr is left empty instead of the load stopping.
+            ' If the file is empty or the line cannot be trimmed, mSvr is left empty instead of the
+            ' load stopping.
             Try
+                strLinea = LineInput(1)
                 mSvr = strLinea.Trim
             Catch ex As Exception
                 mSvr = ""
@@ -525,7 +526,7 @@ Partial Public Class frmSS_MenuPrincipal
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
         strSistema = strPF & "\Utilerias JALSANIX\Utilerias de Base de Datos SQL\SieVer.exe"
-        If Process.GetProcessesByName(strSistema).Length > 1 Then
+        If Process.GetProcessesByName(Path.GetFileNameWithoutExtension(strSistema)).Length > 0 Then
             Exit Sub
         End If
 
@@ -796,18 +797,19 @@ Partial Public Class frmSS_MenuPrincipal
     End Sub
 
     ''' <summary>
-    ''' Undoes Copia_Ibd: copies SieVer.bak back over SieVer.exe, then deletes the .bak. The
-    ''' names are relative, so the current directory must still be the one Copia_Ibd changed to.
+    ''' Undoes Copia_Ibd: copies SieVer.bak back over SieVer.exe, then deletes the .bak, kept when
+    ''' the copy fails. The names are relative, so the current directory must still be the one
+    ''' Copia_Ibd changed to.
     ''' </summary>
     Private Sub Restaura_Ibd()
         Try
             strFue = "SieVer.exe"
             strDes = "SieVer.bak"
             FileCopy(strDes, strFue)
+            Borrar_strDes()
         Catch ex As Exception
 
         End Try
-        Borrar_strDes()
     End Sub
 
     Private Sub Borrar_strDes()
@@ -820,8 +822,8 @@ Partial Public Class frmSS_MenuPrincipal
     End Sub
 
     ''' <summary>
-    ''' Moves SieVer.exe aside as SieVer.bak inside strPath: copy, then delete the .exe.
-    ''' Restaura_Ibd reverses it.
+    ''' Moves SieVer.exe aside as SieVer.bak inside strPath: copy, then delete the .exe, kept when
+    ''' the copy fails. Restaura_Ibd reverses it.
     ''' </summary>
     Private Sub Copia_Ibd()
         ChDir(strPath)
@@ -829,10 +831,10 @@ Partial Public Class frmSS_MenuPrincipal
             strFue = "SieVer.exe"
             strDes = "SieVer.bak"
             FileCopy(strFue, strDes)
+            Borrar_strFue()
         Catch ex As Exception
 
         End Try
-        Borrar_strFue()
     End Sub
 
     Private Sub Borrar_strFue()
@@ -882,7 +884,7 @@ Partial Public Class frmSS_MenuPrincipal
         strSistema = strPF & strDirSie & strPathSis(intSis)
 
         If Not File.Exists(strPathDocs & "\jalsanix.txt") Then
-            If Process.GetProcessesByName(strSistema).Length > 1 Then
+            If Process.GetProcessesByName(Path.GetFileNameWithoutExtension(strSistema)).Length > 0 Then
                 MessageBox.Show("Este sistema ya está en ejecución...", strPathSis(intSis), MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If

@@ -304,6 +304,7 @@ Ok:
             End Try
         Catch error6 As Exception
         End Try
+        Dim strBak As String = strDes
         Traer_Sft()
         If IO.File.Exists(strDes) = False Then
             bolErrTransf = True
@@ -339,7 +340,7 @@ Ok:
             strPath = strPF + strPathSis2(intSis)
             ChDir(strPath)
             Try
-                FileCopy(strDes, strFue)
+                FileCopy(strBak, strSis(intSis))
             Catch error13 As Exception
             End Try
         End If

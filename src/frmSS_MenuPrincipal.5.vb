@@ -461,13 +461,15 @@ Partial Public Class frmSS_MenuPrincipal
         Try
             Fec1 = strVerFecPc
         Catch
-            Fec1 = Nothing
+            intDias = 0
+            Exit Sub
         End Try
 
         Try
             Fec2 = strVerFecSs
         Catch
-            Fec2 = Nothing
+            intDias = 0
+            Exit Sub
         End Try
 
         Try

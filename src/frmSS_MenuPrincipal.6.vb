@@ -357,9 +357,9 @@ Partial Public Class frmSS_MenuPrincipal
                             MessageBoxButtons.OK)
             Me.Close()
         Finally
-            cmdSeg.Dispose()                     '******** Dispose Command
+            If cmdSeg IsNot Nothing Then cmdSeg.Dispose() '******** Dispose Command
             dapSeg.Dispose()                                ' Dispose Adapter
-            darSeg.Close()                                  ' Close DataReader
+            If darSeg IsNot Nothing Then darSeg.Close()     ' Close DataReader
             cnnBDSeg.Close()                     '******** Close Connection
             cnnBDSeg.Dispose()                    ' Dispose Connection.
         End Try
@@ -435,7 +435,12 @@ Partial Public Class frmSS_MenuPrincipal
         ' bounding box.
         ReDim Preserve corners(2)
         gr_out.DrawImage(bm_in, corners)
+        gr_out.Dispose()
+        bm_in.Dispose()
+        ' The frame drawn before this one is released once it is no longer shown.
+        Dim imgAnterior As Image = PicLogo.Image
         PicLogo.Image = bm_out
+        If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
         ' The last frame drawn is 360 degrees, which looks the same as 0. The counter then
         ' restarts at 1 and the spin waits for Timer2 to turn it back on.
         If intIr > 360 Then
@@ -482,7 +487,7 @@ Partial Public Class frmSS_MenuPrincipal
             objStreamWriter.WriteLine(objEncriptado.ToString())
             objStreamWriter.Close()
         Catch ex As Exception
-            objStreamWriter.Close()
+            If objStreamWriter IsNot Nothing Then objStreamWriter.Close()
         End Try
         Beep()
     End Sub

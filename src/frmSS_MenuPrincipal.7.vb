@@ -24,9 +24,9 @@ Partial Public Class frmSS_MenuPrincipal
             ' disposed here.
             frmMan.Dispose()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message.ToString)
         End Try
-        ' Any exception from the manuals form is swallowed, so the cursor is still restored.
+        ' Any exception from the manuals form is shown, and the cursor is still restored.
         Cursor.Current = Cursors.Default
     End Sub
 
@@ -75,9 +75,9 @@ Partial Public Class frmSS_MenuPrincipal
         strSistema = strPF & "\Grupo Nubalia\Actualizar Software Nubalia Net\SieVer.exe"
 
         Dim nProcs As Integer = _
-        System.Diagnostics.Process.GetProcessesByName(strSistema).Length
-        ' The launch is skipped when more than one process matches the name.
-        If nProcs > 1 Then Exit Sub
+        System.Diagnostics.Process.GetProcessesByName(IO.Path.GetFileNameWithoutExtension(strSistema)).Length
+        ' The launch is skipped when a process of that name is already running.
+        If nProcs > 0 Then Exit Sub
 
         ' bolMineLio is True only while Ejecutar_sistema runs and is reset when it returns.
         bolMineLio = True

@@ -118,8 +118,7 @@ Public Class frmSis_OtrosSis
         strSqlServer = Mid(CurDir(), 1, 2) & "\ZentrixDocs\SqlServer.txt"
         If File.Exists(strSqlServer) Then
             FileOpen(1, strSqlServer, OpenMode.Input)
-            strLinea = LineInput(1)
-            Try : mSvr = strLinea.Trim : Catch ex As Exception : mSvr = "" : End Try
+            Try : strLinea = LineInput(1) : mSvr = strLinea.Trim : Catch ex As Exception : mSvr = "" : End Try
             FileClose(1)
         Else
             mSvr = "zentrixserver.example"
@@ -127,7 +126,7 @@ Public Class frmSis_OtrosSis
         strPathSvrSql = "http://USUARIO:CLAVE@" & mSvr
         SvrSql = mSvr + "," + "1433"
 
-        strCnnBDAut = "Data Source=" & SvrSql & ";User ID=sa;Password=CLAVE;Initial Catalog=BDAut"
+        strCnnBDAut = "Data Source=" & SvrSql & ";User ID=sa;Password=" & modPswSql & ";Initial Catalog=BDAut"
 
         Cargar_Sistemas()
         Crea_controles()
@@ -200,7 +199,7 @@ Public Class frmSis_OtrosSis
 
 
         If Not File.Exists(strPathDocs & "\" & "zentrix.txt") Then
-            If Process.GetProcessesByName(strSistema).Length > 1 Then
+            If Process.GetProcessesByName(Path.GetFileNameWithoutExtension(strSistema)).Length > 0 Then
                 MessageBox.Show("Este sistema ya está en ejecución...", strPathSis(intSis), MessageBoxButtons.OK, MessageBoxIcon.Stop)
                 Exit Sub
             End If
@@ -558,11 +557,10 @@ GrabarAct:
             End If
 
             FileCopy(strFue, strDes)
+            Kill(strFue)
         Catch ex As Exception
         End Try
         Dim strBak As String = strDes
-
-        Try : Kill(strFue) : Catch ex As Exception : End Try
 
         Traer_Sft()
         If Not File.Exists(strDes) Then
@@ -857,8 +855,8 @@ GrabarAct:
             intDias = 0
             Exit Sub
         End If
-        Try : Fec1 = CType(strVerFecPc, Date) : Catch ex As Exception : Fec1 = Nothing : End Try
-        Try : Fec2 = CType(strVerFecSs, Date) : Catch ex As Exception : Fec2 = Nothing : End Try
+        Try : Fec1 = CType(strVerFecPc, Date) : Catch ex As Exception : intDias = 0 : Exit Sub : End Try
+        Try : Fec2 = CType(strVerFecSs, Date) : Catch ex As Exception : intDias = 0 : Exit Sub : End Try
 
         Try : intDias = DateDiff(DateInterval.Day, Fec1, Fec2) : Catch ex As Exception : intDias = 0 : End Try
 

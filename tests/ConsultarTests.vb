@@ -98,9 +98,12 @@ Public Class ConsultarTests
     End Function
 
     <Fact>
-    Public Sub Instalar_VersionMasNueva_LaTraeYlaInstala()
+    Public Sub Instalar_VersionMasNueva_LaTraeYlaEntregaAlInstalador()
         Dim objRespuestas As Respuestas = Instalar(0)
-        Assert.Contains(objRespuestas.Vistos, Function(strVisto) strVisto.StartsWith("Instalación exitosa...|Versión de  Contabilidad  instalada."))
+        Assert.Contains("/VersionesDeSoftware/Contabilidad/9.9.9.9_01122026/Instalar.msi", Entorno.Pedidos())
+        ' Mono does not run the installer (README), so the version is reported as not installed.
+        Assert.Contains(objRespuestas.Vistos, Function(strVisto) strVisto.StartsWith("Error al actualizar...|"))
+        Assert.DoesNotContain(objRespuestas.Vistos, Function(strVisto) strVisto.StartsWith("Instalación exitosa..."))
     End Sub
 
     <Fact>

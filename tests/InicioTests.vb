@@ -67,6 +67,16 @@ Public Class InicioTests
     End Sub
 
     <Fact>
+    Public Sub ParametrosDeSeguridad_BDSegCaida_AvisaYcierra()
+        Dim frmMenu As New frmSS_MenuPrincipal
+        modstrCnnBDSEG = Entorno.CnnCaida
+        Using objRespuestas As New Respuestas()
+            Entorno.Llamar(frmMenu, "Leer_Parametros")
+            Assert.StartsWith("Proceso no autorizado...|Este software no es compatible", objRespuestas.Mensajes)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LicSvrAntiguo_SeConvierteYseLee()
         ' One 128-byte record of the old random-access file: a variable-length string is stored as
         ' its 2-byte length and its characters.

@@ -31,18 +31,19 @@ Public Class InstalarTests
         Entorno.Publicar("JalsanixUtilerias/Autorizar Licencia/Instalar.msi", "llave")
         Using objRespuestas As New Respuestas(DialogResult.Yes, DialogResult.No)
             Entorno.Pulsar(Entorno.MenuTrasLicencia().InstalarUtileriasDeBDSqlYAutorizaLicenciaToolStripMenuItem)
-            Assert.Equal({"Verificar nueva versión de software...", "Actualizar Software Nubalia Net..."}, objRespuestas.Vistos.Select(Function(strVisto) strVisto.Split("|"c)(0)))
+            ' The second is the host's refusal to run the installer (README), which the code reports.
+            Assert.Equal({"Verificar nueva versión de software...", "", "Actualizar Software Nubalia Net..."}, objRespuestas.Vistos.Select(Function(strVisto) strVisto.Split("|"c)(0)))
         End Using
         Assert.Contains("/JalsanixUtilerias/Utilerias%20de%20Base%20de%20Datos%20SQL/Instalar.msi", Entorno.Pedidos())
         Assert.DoesNotContain("/JalsanixUtilerias/Autorizar%20Licencia/Instalar.msi", Entorno.Pedidos())
     End Sub
 
-    ''' <summary>Actualizar software with SieVer 1.0.0.0 installed and the given version on the server.</summary>
-    Private Function ActualizarSieVer(ByVal strVersion As String) As Respuestas
-        Entorno.Programa(SieVer)
+    ''' <summary>Actualizar software with SieVer 1.0.0.0 installed (unless told) and the given version, with its installer unless told, on the server.</summary>
+    Private Function ActualizarSieVer(ByVal strVersion As String, Optional ByVal bolInstalado As Boolean = True, Optional ByVal bolInstalador As Boolean = True) As Respuestas
+        If bolInstalado Then Entorno.Programa(SieVer)
         Entorno.Programa("Program Files\Grupo Nubalia\Actualizar Software Nubalia Net\SieVer.exe")
         Entorno.Publicar("CumbreSoftware/Actualizar Software Cumbre Net/vSft.dat", Version(strVersion))
-        Entorno.Publicar("CumbreSoftware/Actualizar Software Cumbre Net/Instalar.msi", "sieVer")
+        If bolInstalador Then Entorno.Publicar("CumbreSoftware/Actualizar Software Cumbre Net/Instalar.msi", "sieVer")
         Using objRespuestas As New Respuestas()
             Entorno.Pulsar(Entorno.MenuTrasLicencia().ActualizarSoftwareToolStripMenuItem)
             Return objRespuestas
@@ -64,6 +65,34 @@ Public Class InstalarTests
         Assert.Empty(ActualizarSieVer("1.0.0.0").Vistos)
         Assert.DoesNotContain("/CumbreSoftware/Actualizar%20Software%20Cumbre%20Net/Instalar.msi", Entorno.Pedidos())
         Assert.Contains("SieVer.exe", Entorno.Ejecutados())
+    End Sub
+
+    <Fact>
+    Public Sub ActualizarSoftware_SinInstaladorEnElServidor_RestauraSieVer()
+        ActualizarSieVer("2.0.0.0", bolInstalador:=False)
+        Assert.True(File.Exists(Entorno.Unidad & "/" & SieVer.Replace("\", "/")))
+    End Sub
+
+    <Fact>
+    Public Sub ActualizarSoftware_SinSieVer_TraeElInstaladorYarranca()
+        ActualizarSieVer("2.0.0.0", bolInstalado:=False)
+        Assert.Contains("/CumbreSoftware/Actualizar%20Software%20Cumbre%20Net/Instalar.msi", Entorno.Pedidos())
+        Assert.Contains("Grupo Nubalia/Actualizar Software Nubalia Net/SieVer.exe", Entorno.Ejecutados().Replace("\", "/"))
+    End Sub
+
+    <Fact>
+    Public Sub ActualizarSoftware_SieVerEnEjecucion_NoArrancaOtro()
+        ' A running program named SieVer: a copy of sleep, which Mono lists by its name without ".exe".
+        Dim strEnEjecucion As String = Path.Combine(Path.GetTempPath(), "SieVer.exe")
+        File.Copy("/bin/sleep", strEnEjecucion, True)
+        Using prcSieVer As Process = Process.Start(strEnEjecucion, "30")
+            Try
+                ActualizarSieVer("1.0.0.0")
+            Finally
+                prcSieVer.Kill()
+            End Try
+        End Using
+        Assert.Equal("", Entorno.Ejecutados(500))
     End Sub
 
     <Fact>
