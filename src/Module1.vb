@@ -97,7 +97,7 @@ Module Module1
     Public modDataView As DataView = New DataView
     Public mBolValUtiKeyDoc As Boolean, mSta As String, mVsvr, mVpc, mFsvr, mFpc, mDias As String
     Public mstrCnnBDAut, mNomSis As String
-    Public mWidht As Integer = 1024
+    Public mWidth As Integer = 1024
     Public mHeight As Integer = 768
     Public mCveLicSie, mCveLicPc As String
     Public mMult As String, mTit As String, mRsp As Integer, mSis As Integer, mTip As Integer, mTip2 As Integer

@@ -76,7 +76,7 @@ Public Class frmSS_AutorizarEmpresa
 
         Dim clalogo As claseLogoJalsanix
         Dim redimension As New claseResizeForm
-        redimension.ResizeForm(Me, mWidht, mHeight)
+        redimension.ResizeForm(Me, mWidth, mHeight)
         ' mGrd is assigned before ResizeGrid, which takes no grid argument.
         mGrd = grdLicencias
         redimension.ResizeGrid()

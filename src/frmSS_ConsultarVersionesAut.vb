@@ -49,7 +49,7 @@ Public Class frmSS_ConsultarVersionesAut
     Dim strLicPc As String
 #End Region 'Variables------------------------------------------------------
 
-    Private Sub frmCnt_ConsultaAlm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSS_ConsultarVersionesAut_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         claExhibeLogo.clase_ExhibeLogo()
         PicLogo.Image = claExhibeLogo.clase_imgLogo
         'Datos del server--------------------------------------------------------------------
@@ -84,7 +84,7 @@ Public Class frmSS_ConsultarVersionesAut
 
         ' Ajustar proporción -----------------------------------------------------
         Dim ResizeForm As New claseResizeForm
-        ResizeForm.ResizeForm(Me, mWidht, mHeight)
+        ResizeForm.ResizeForm(Me, mWidth, mHeight)
 
         mGrd = Me.grdAlm
         ResizeForm.ResizeGrid()

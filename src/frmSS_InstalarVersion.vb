@@ -101,7 +101,7 @@ Public Class frmSS_InstalarVersion
 
         'Acomoda la forma y el grid
         Dim formulario As New claseResizeForm
-        formulario.ResizeForm(Me, mWidht, mHeight)
+        formulario.ResizeForm(Me, mWidth, mHeight)
         ' ResizeGrid takes no argument, so the grid is handed over through mGrd first.
         mGrd = grdAct
         formulario.ResizeGrid()

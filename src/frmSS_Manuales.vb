@@ -149,7 +149,7 @@ Public Class frmSS_Manuales
         Try : Kill("Analisis*.pps") : Catch ex As Exception : End Try
 
         Dim myResizeForm As New claseResizeForm
-        myResizeForm.ResizeForm(Me, mWidht, mHeight)
+        myResizeForm.ResizeForm(Me, mWidth, mHeight)
         Me.CenterToScreen()
 
         Dim Logo As New claseLogoJalsanix

@@ -301,7 +301,7 @@ Partial Public Class frmSS_MenuPrincipal
         Dim oRsz As New claseResizeForm
 
         ' The size is set before centring, so centring uses the new size.
-        oRsz.ResizeForm(Me, mWidht, mHeight)
+        oRsz.ResizeForm(Me, mWidth, mHeight)
         Me.CenterToScreen()
 
         Dim oLgo As New claseLogoJalsanix()
@@ -555,245 +555,245 @@ Partial Public Class frmSS_MenuPrincipal
         strSistema = "Pre_VentasPos.pps"
         strMensaje = "Sistema de Ventas POS "
         strPathDoc = strPathPreSftVta
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfANV_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfANV.Click
         strSistema = "Pre_AnalisisDeVentas.pps"
         strMensaje = "Sistema Análisis de Ventas "
         strPathDoc = strPathPreSftVta
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfVIP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfVIP.Click
         strSistema = "Pre_ClienteFrecuente.pps"
         strMensaje = "Sistema Cliente Frecuente "
         strPathDoc = strPathPreSftVta
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfFAC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfFAC.Click
         strSistema = "Pre_Facturacion.pps"
         strMensaje = "Sistema de Facturación "
         strPathDoc = strPathPreSftOpe
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfRFC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfRFC.Click
         strSistema = "Pre_FacturacionRfc.pps"
         strMensaje = "Sistema de Facturación RFC "
         strPathDoc = strPathPreSftVta
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfCSD_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfCSD.Click
         strSistema = "Pre_ClubesSocYdep.pps"
         strMensaje = "Sistema de Clubes Sociales y Deportivos "
         strPathDoc = strPathPreSftVta
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfAJR_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         strSistema = "Pre_VentasJr.pps"
         strMensaje = "Sistema de Punto de Venta Jr "
         strPathDoc = strPathPreSftVta
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfCNR_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfCNR.Click
         strSistema = "Pre_ComunicacionRemota.pps"
         strMensaje = "Sistema de Comunicación Remota "
         strPathDoc = strPathPreSftVta
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfCer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfCer.Click
         strSistema = "Pre_Certificados.pps"
         strMensaje = "Sistema de Certificados "
         strPathDoc = strPathPreSftVta
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfPRU_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfPRU.Click
         strSistema = "Pre_Costos.pps"
         strMensaje = "Sistema de Costos "
         strPathDoc = strPathPreSftOpe
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfCOM_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfCOM.Click
         strSistema = "Pre_Compras.pps"
         strMensaje = "Sistema de Compras "
         strPathDoc = strPathPreSftOpe
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfORD_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfORD.Click
         strSistema = "Pre_OrdenesDeCompra.pps"
         strMensaje = "Sistema de Ordenes de Compra "
         strPathDoc = strPathPreSftOpe
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfALM_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfALM.Click
         strSistema = "Pre_Inventarios.pps"
         strMensaje = "Sistema de Inventarios "
         strPathDoc = strPathPreSftOpe
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfIAR_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfIAR.Click
         strSistema = "Pre_InterfaseArgus.pps"
         strMensaje = "Sistema Intefase Argus "
         strPathDoc = strPathPreSftOpe
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfPDP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfPDP.Click
         strSistema = "Pre_ProgramacionDeProduccion.pps"
         strMensaje = "Sistema Programación de Programación "
         strPathDoc = strPathPreSftOpe
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfPRE_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfPRE.Click
         strSistema = "Pre_Presupuestos.pps"
         strMensaje = "Sistema de Presupuestos "
         strPathDoc = strPathPreSftOpe
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfANR_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfANR.Click
         strSistema = "Pre_AnalisisDeRendimiento.pps"
         strMensaje = "Sistema Análisis de Rendimiento "
         strPathDoc = strPathPreSftOpe
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfSEG_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfSEG.Click
         strSistema = "Pre_Seguridad.pps"
         strMensaje = "Sistema de Seguridad "
         strPathDoc = strPathPreSftAdm
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfCNT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfCNT.Click
         strSistema = "Pre_Contabilidad.pps"
         strMensaje = "Sistema de Contabilidad "
         strPathDoc = strPathPreSftAdm
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfCHP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfCHP.Click
         strSistema = "Pre_ChequesPoliza.pps"
         strMensaje = "Sistema de Cheques Póliza "
         strPathDoc = strPathPreSftAdm
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfCXC_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfCXC.Click
         strSistema = "Pre_CuentasPorCobrar.pps"
         strMensaje = "Sistema de Cuentas por Cobrar "
         strPathDoc = strPathPreSftAdm
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfCXP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfCXP.Click
         strSistema = "Pre_CuentasPorPagar.pps"
         strMensaje = "Sistema de Cuentas por Pagar "
         strPathDoc = strPathPreSftAdm
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfCBA_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfCBA.Click
         strSistema = "Pre_ConciliacionBancaria.pps"
         strMensaje = "Sistema de Conciliación Bancaria "
         strPathDoc = strPathPreSftAdm
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfNOM_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfNOM.Click
         strSistema = "Pre_Nomina.pps"
         strMensaje = "Sistema de Nómina "
         strPathDoc = strPathPreSftAdm
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfEYS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfEYS.Click
         strSistema = "Pre_EntradasYsalidas.pps"
         strMensaje = "Sistema de Entradas y Salidas "
         strPathDoc = strPathPreSftAdm
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfACT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfACT.Click
         strSistema = "Pre_ActivosFijos.pps"
         strMensaje = "Sistema de Activos Fijos "
         strPathDoc = strPathPreSftAdm
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfAFI_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfAFI.Click
         strSistema = "Pre_AnalisisFinanciero.pps"
         strMensaje = "Sistema de Análisis Financiero "
         strPathDoc = strPathPreSftAdm
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfBra_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfFBra.Click
         strSistema = "Pre_Brazaletes.pps"
         strMensaje = "Sistema de Brazaletes "
         strPathDoc = strPathPreSftVta
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfAud_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfAud.Click
         strSistema = "Pre_AuditoriaDeOperacion.pps"
         strMensaje = "Sistema Auditoría de Operación"
         strPathDoc = strPathPreSftOpe
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfAvt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfAvt.Click
         strSistema = "Pre_AuditoriaDeVentas.pps"
         strMensaje = "Sistema Auditoría de Ventas"
         strPathDoc = strPathPreSftVta
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfPol_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         strSistema = "Pre_ControlDeServicios.pps"
         strMensaje = "Sistema Control de Servicios"
         strPathDoc = strPathPreSftInt
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfDot_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfDot.Click
         strSistema = "Pre_Diot.pps"
         strMensaje = "Sistema Diot"
         strPathDoc = strPathPreSftAdm
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfIDE_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfIDE.Click
         strSistema = "Pre_IdentificaciónDeDepósitos.pps"
         strMensaje = "Sistema Identificación de Depósitos "
         strPathDoc = strPathPreSftAdm
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfPdv_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfPdv.Click
         strSistema = "Pre_PuntoDeventa.pps"
         strMensaje = "Sistema Punto de Venta "
         strPathDoc = strPathPreSftVta
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInfRec_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfRec.Click
         strSistema = "Pre_Recompensas.pps"
         strMensaje = "Sistema de Recompensas "
         strPathDoc = strPathPreSftVta
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     ''' <summary>
@@ -893,9 +893,9 @@ Partial Public Class frmSS_MenuPrincipal
         ' When mMult is "1", a company is chosen before every launch. The label is then
         ' rebuilt from modClaveLicencia and modNombreEmpresa after the dialog.
         If mMult = "1" Then
-            Dim ofrm8 As New frmSS_AutorizarEmpresa
-            ofrm8.ShowDialog()
-            ofrm8.Dispose()
+            Dim frmAutEmp As New frmSS_AutorizarEmpresa
+            frmAutEmp.ShowDialog()
+            frmAutEmp.Dispose()
             lblAut.Text = modClaveLicencia & "  " & modNombreEmpresa
         End If
 

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 
 ''' <summary>
 ''' The main window's constructor, its helpers and the declarations that InitializeComponent
-''' (frmSS_MenuPrincipal.2.vb) and the other parts use.
+''' (frmSS_MenuPrincipal.Designer.vb) and the other parts use.
 ''' </summary>
 Partial Public Class frmSS_MenuPrincipal
     Inherits System.Windows.Forms.Form

@@ -392,7 +392,7 @@ Otro:
                 Proceso_Actualizacion()
             Else
                 Beep()
-                Mensaje_NoAutorizado2()
+                Mensaje_NoAutorizadoActualizar()
                 Asigna_Campos()
                 strSta = "1"
             End If

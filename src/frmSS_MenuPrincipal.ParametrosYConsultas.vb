@@ -492,7 +492,7 @@ Partial Public Class frmSS_MenuPrincipal
         Beep()
     End Sub
 
-    Private Sub x()
+    Private Sub Averiguar_Version()
         Dim FileName As String, FileVersion
         FileName = InputBox(" Ruta del archivo para obtener la versión", " Averiguar Versión ")
         ' InputBox returns "" on Cancel, and "" compares equal to Nothing for VB strings, so both
@@ -529,8 +529,8 @@ Partial Public Class frmSS_MenuPrincipal
         mDias = intDias.ToString
         mSis = intSis
         mNomSis = strSftNet(intSis).ToString
-        ' mTip2 = 0 asks for the single module in mSis, while Consultar_Version2 sets 1 for all
-        ' projects.
+        ' mTip2 = 0 asks for the single module in mSis, while Consultar_UltimasActualizaciones sets 1
+        ' for all projects.
         mTip = 1
         mTip2 = 0
 
@@ -543,7 +543,7 @@ Partial Public Class frmSS_MenuPrincipal
 
     End Sub
 
-    Private Sub Consultar_Version2()
+    Private Sub Consultar_UltimasActualizaciones()
         Beep()
         Cursor.Current = Cursors.WaitCursor
         Cursor.Current = Cursors.Default
@@ -572,7 +572,7 @@ Partial Public Class frmSS_MenuPrincipal
 
     Private Sub btnUltAct_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUltAct.Click
         Cursor.Current = Cursors.WaitCursor
-        Consultar_Version2()
+        Consultar_UltimasActualizaciones()
         Cursor.Current = Cursors.Default
         ' The option is cleared after the dialog closes, so each query needs it checked again.
         chkConVer.Checked = False
@@ -590,7 +590,7 @@ Partial Public Class frmSS_MenuPrincipal
                         MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
-    Private Sub Mensaje_NoAutorizado2()
+    Private Sub Mensaje_NoAutorizadoActualizar()
         MessageBox.Show("Hay una nueva versión de software disponible" & Chr(13) & _
                         strVerFecPc & "  " & strVerNumPc & "  Versión en su Pc" & Chr(13) & _
                         strVerFecSs & "  " & strVerNumSs & "  Versión en el Servidor Vertice" & Chr(13) & _
@@ -724,12 +724,12 @@ Partial Public Class frmSS_MenuPrincipal
     Private Sub ProyectoJalsanixToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProyectoJalsanixToolStripMenuItem.Click
         Cursor.Current = Cursors.WaitCursor
         Try
-            ' Proc_EhibirDocumento takes no arguments, so these three fields are set before the
+            ' Proc_ExhibirDocumento takes no arguments, so these three fields are set before the
             ' call.
             strSistema = "Pre_ProgramasVertice.ppsx"
             strMensaje = "Solución Vertice ERP"
             strPathDoc = strPathPreVta
-            Proc_EhibirDocumento()
+            Proc_ExhibirDocumento()
         Catch ex As Exception
             Exit Try
         End Try

@@ -307,7 +307,7 @@ Partial Public Class frmSS_MenuPrincipal
         End Select
     End Sub
 
-    Private Sub Proc_EhibirDocumento()
+    Private Sub Proc_ExhibirDocumento()
         ExisteCarpeta = IO.Directory.Exists(strPathDocs)
 
         If Not ExisteCarpeta Then

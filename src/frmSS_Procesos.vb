@@ -50,7 +50,7 @@ Public Class frmSS_Procesos
         '*********************************************************************************
 
         Dim obj_ResizeForm As New claseResizeForm
-        obj_ResizeForm.ResizeForm(Me, mWidht, mHeight)
+        obj_ResizeForm.ResizeForm(Me, mWidth, mHeight)
         Me.CenterToScreen()
 
         '*********************************************************************************
@@ -80,84 +80,84 @@ Public Class frmSS_Procesos
         strSistema = "Pre_ProcesoDeControlDiario.pps"
         strMensaje = "Procesos de Control Diario "
         strPathDoc = strPathPrePro
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnIngresos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIngresos.Click
         strSistema = "Pre_ProcesoControlDeIngresos.pps"
         strMensaje = "Control de Ingresos "
         strPathDoc = strPathPrePro
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnCompras_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCompras.Click
         strSistema = "Pre_ProcesoControlDeCompras.pps"
         strMensaje = "Control de Compras "
         strPathDoc = strPathPrePro
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnCostos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCostos.Click
         strSistema = "Pre_ProcesoControlDeCostos.pps"
         strMensaje = "Control de Costos "
         strPathDoc = strPathPrePro
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnInventarios_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInventarios.Click
         strSistema = "Pre_ProcesoControlDeInventarios.pps"
         strMensaje = "Control de Inventarios "
         strPathDoc = strPathPrePro
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
-    Private Sub btnInterfase_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInterfase.Click
+    Private Sub btnInterfase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInterfase.Click
         strSistema = "Pre_ProcesoDeInterfaseArgus.pps"
         strMensaje = "Interfase Argus "
         strPathDoc = strPathPrePro
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnCatalogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCatalogo.Click
         strSistema = "Pre_ProcesoCrearCatalogoDePlus.pps"
         strMensaje = "Diseño de Catálogo de Plus "
         strPathDoc = strPathPrePro
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnCancelaciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelaciones.Click
         strSistema = "Pre_ProcesoDeCancelaciones.pps"
         strMensaje = "Cancelaciones "
         strPathDoc = strPathPrePro
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnAltEmp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAltEmp.Click
         strSistema = "Pre_ProcesoAltaDeEmpleados.pps"
         strMensaje = "Alta de Empleados"
         strPathDoc = strPathPrePro
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnAltTipCam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAltTipCam.Click
         strSistema = "Pre_ProcesoTipoDeCambio.pps"
         strMensaje = "Alta Tipo de Cambio"
         strPathDoc = strPathPrePro
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     Private Sub btnElementos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnElementos.Click
         strSistema = "Pre_ElementosDeOperacionEnLosNegocios_03.pps"
         strMensaje = "Elementos de Operación "
         strPathDoc = strPathPreVta
-        Proc_EhibirDocumento()
+        Proc_ExhibirDocumento()
     End Sub
 
     ''' <summary>
     ''' Callers set strSistema and strPathDoc first. The folder check uses strPathDocs, but the file
     ''' is looked for in modPathPps.
     ''' </summary>
-    Private Sub Proc_EhibirDocumento()
+    Private Sub Proc_ExhibirDocumento()
         ExisteCarpeta = IO.Directory.Exists(strPathDocs)
         If ExisteCarpeta = False Then
             MessageBox.Show("No tiene instalado JalsanixDocs.", "JalsanixDocs no instalado...", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -142,7 +142,7 @@ Public Class frmSis_OtrosSis
         End If
 
         Dim claResizeForm As New claseResizeForm
-        claResizeForm.ResizeForm(Me, mWidht, mHeight)
+        claResizeForm.ResizeForm(Me, mWidth, mHeight)
 
         Me.CenterToScreen()
         Dim LogoJalsanix As New claseLogoJalsanix
@@ -425,7 +425,7 @@ Siguiente:
 
         Else
             Beep()
-            Mensaje_NoAutorizado2()
+            Mensaje_NoAutorizadoActualizar()
             Asigna_Campos()
             strSta = "1"
 
@@ -960,7 +960,7 @@ GrabarAct:
         System.Windows.Forms.Cursor.Current = Cursors.Default
 
     End Sub
-    Private Sub Mensaje_NoAutorizado2()
+    Private Sub Mensaje_NoAutorizadoActualizar()
         '*for clientes sin pólizas...
         MessageBox.Show("Hay una nueva versión de software disponible" & Chr(13) & strVerFecPc & "  " & _
                         strVerNumPc & "  Versión en su Pc" + Chr(13) + strVerFecSs & "  " & _
