@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Imports System.IO.Directory
 Imports System.IO
 Imports System.ServiceProcess
-Imports ZipForge2003.IceTansy.ZipForge
+Imports ComponentAce.Compression.ZipForge
 Imports System.Data.OleDb
 Imports MineLio.datos
 
