@@ -8,7 +8,7 @@ Imports System.Security.Cryptography
 ''' Module members are shared for the whole process and reachable without qualification anywhere in
 ''' MineLio, so every screen reads and writes the same values.
 ''' </summary>
-Module Module1
+Module modGlobales
     ''' <summary>
     ''' Dim inside a Structure declares Public fields. String fields start as Nothing, not "", until
     ''' assigned.
