@@ -253,7 +253,6 @@ Public Class frmSS_ConsultarVersionesAut
             datAlm = dasAlm.Tables("grdAlm")
 
             If Not dasAlm Is Nothing Then
-                davAlm = New DataView
                 davAlm = dasAlm.Tables("grdAlm").DefaultView
                 grdAlm.DataSource = davAlm
                 If grdAlm.CurrentRowIndex <> -1 Then
